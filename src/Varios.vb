@@ -35,8 +35,7 @@ Module Varios
         Loop Until destino.Substring(destino.Length - cont, 1) = "\"
         Dim finDestino As String = destino.Substring(0, destino.Length - cont)
         Try
-            ' The match is case-sensitive, so ".UNR" goes to Others.
-            Select Case extension
+            Select Case extension.ToLower()
                 Case ".unr"
                     If CompExisteDirectorio(finDestino + "\maps") = False Then
                         MkDir(finDestino + "\maps")

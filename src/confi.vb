@@ -83,9 +83,8 @@ Module confi
         Do
             Try
                 line = fileIn.ReadLine
-                ' Only the text between the first and second "=" becomes the value, so a value
-                ' that holds "=" is cut short.
-                parse = line.Split(equal)
+                ' Only the first "=" splits the line, so a value that holds "=" stays whole.
+                parse = line.Split(New Char() {equal}, 2)
 
                 Select Case (parse(0).Trim)
                     Case "OVERWRITE"

@@ -134,17 +134,20 @@ Partial Friend Class frmPrincipal
                 Cont2 = 0 ' Contador de ficheros coincidentes con la tabla
                 cont = 0 ' Contador de archivos que se han podido copiar satisfactoriamente
                 err = 0 ' Contador de errores en la copia
+                ' The paths in the boxes are used, whether typed or found with Search.
+                confi.pCache = txtPathCache.Text
+                confi.pDestino = txtPathDest.Text
                 ' Recuperamos los archivos seleccionador y cargamos la tabla con ellos
                 Dim TablaFicheros As DataTable
                 TablaFicheros = Seleccionar()
 
                 ' Counts the same confi.tabla that Seleccionar returns, so Total equals the number
                 ' of rows the loop copies and fits the bar's Maximum.
-                Total = NumeroLineasFichero() 'Averiguamos el numero de lineas seleccionadas en el DataSet TablaFicheros que tiene el valor VERDADERO
+                If Not TablaFicheros Is Nothing Then Total = NumeroLineasFichero() 'Averiguamos el numero de lineas seleccionadas en el DataSet TablaFicheros que tiene el valor VERDADERO
                 pbrBarraProgreso.Maximum = Total
 
-                ' A Nothing table makes the count throw inside its own Try and return 0, so either
-                ' test skips the copy.
+                ' A Nothing table (the selection was cancelled) is not counted and leaves Total at
+                ' 0, so either test skips the copy.
                 If Not (TablaFicheros Is Nothing Or Total = 0) Then
 
                     'ACCEDEMOS AL LOG
@@ -169,6 +172,7 @@ Partial Friend Class frmPrincipal
                             ' Column 0 holds the selection flag. Unselected rows do not advance
                             ' the bar, which keeps it in step with Total.
                             If fila(0) = True Then ' Si el fichero esta seleccionado
+                                Cont2 += 1
 
                                 ' Creamos el path completo el origen y destino
                                 ' La ruta del origen
@@ -338,9 +342,8 @@ Partial Friend Class frmPrincipal
 
     Private Function Seleccionar() As DataTable
         Dim dlgSeleccion As New frmSeleccion
-        ' The DialogResult is not checked, so the table is returned even if the dialog is
-        ' cancelled.
-        dlgSeleccion.ShowDialog()
+        ' Only Accept returns the table; Cancel or the close box gives Nothing.
+        If dlgSeleccion.ShowDialog() <> DialogResult.OK Then Return Nothing
         Return confi.tabla
     End Function
 

@@ -219,6 +219,7 @@ Partial Public Class frmSeleccion
     End Sub
 
     Private Sub btnAceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
+        Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
 
