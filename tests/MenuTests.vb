@@ -41,7 +41,7 @@ Public Class MenuTests
     <Fact>
     Public Sub ConfigurationAcceptSavesTheOptionsAndCancelLeavesTheFile()
         Dim dir As String = DirectorioNuevo()
-        Dim cache As String = dir & "=b\cache"
+        Dim cache As String = dir & "\a=b\cache"
         Using frm As New frmPrincipal()
             frm.Show()
             Using New Respuestas(Sub(f)

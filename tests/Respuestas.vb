@@ -26,7 +26,7 @@ Friend Class Respuestas
     Private esperas As Integer
     Private WithEvents reloj As New Timer With {.Interval = 50}
 
-    Public Sub New(Optional ByVal respuesta As Action(Of Form) = Nothing)
+    Public Sub New(ByVal respuesta As Action(Of Form))
         Me.respuesta = respuesta
         reloj.Start()
     End Sub
