@@ -25,7 +25,7 @@ Module confi
 
         Try
             Dim r As RegistryKey = Registry.LocalMachine.OpenSubKey _
-                                    ("SOFTWARE\Unreal Technology\Installed Apps\UnrealTournament", True)
+                                    ("SOFTWARE\Unreal Technology\Installed Apps\UnrealTournament", False)
 
 
             ' If the registry key is absent, r is Nothing and this call throws, so the fixed
@@ -35,6 +35,7 @@ Module confi
             Catch ex As Exception
                 clave = "C:\UnrealTournament"
             End Try
+            If Not r Is Nothing Then r.Close()
 
             ' Creating and closing the file first leaves it empty, so AppendText starts from a
             ' blank file.
@@ -156,7 +157,8 @@ Module confi
         Dim fs As FileStream
 
         key = Registry.LocalMachine.OpenSubKey _
-                    ("SOFTWARE\Unreal Technology\Installed Apps\UnrealTournament", True)
+                    ("SOFTWARE\Unreal Technology\Installed Apps\UnrealTournament", False)
+        If Not key Is Nothing Then key.Close()
 
         Try
 

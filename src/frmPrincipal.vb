@@ -238,6 +238,7 @@ Partial Friend Class frmPrincipal
                     log.CerrarLog(NombreLog, Cont2, cont, err)
                 End If
             End If
+            archivocache.Close()
         End If
 
         ' Runs on every path, including the early exits, and also resets the progress bar to 0.

@@ -142,9 +142,9 @@ Partial Public Class frmSeleccion
     End Sub
 
     Private Sub CargaDatosCache()
+        Dim swCache As System.IO.StreamReader = Nothing
         Try
             Dim strCad As String
-            Dim swCache As System.IO.StreamReader
             Dim reg As DataRow
 
             ' leemos el cache y copiamos en el la relac 
@@ -174,6 +174,8 @@ Partial Public Class frmSeleccion
         Catch excepcion As Exception
             ' On a read error the rows added so far stay and the dialog still opens.
             MessageBox.Show(excepcion.Message)
+        Finally
+            If Not swCache Is Nothing Then swCache.Close()
         End Try
     End Sub
 

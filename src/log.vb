@@ -40,12 +40,13 @@ Module log
             ' 0 is returned.
             log.Close()
 
-            Dim registro As StreamWriter = File.AppendText(aux)
-            registro.WriteLine("FICHERO REGISTRO DE UT CACHER")
-            registro.WriteLine("Fecha: " & DateTime.Now.ToString)
-            registro.WriteLine()
-            registro.Flush()
-            registro.Close()
+            Using registro As StreamWriter = File.AppendText(aux)
+                registro.WriteLine("FICHERO REGISTRO DE UT CACHER")
+                registro.WriteLine("Fecha: " & DateTime.Now.ToString)
+                registro.WriteLine()
+                registro.Flush()
+                registro.Close()
+            End Using
 
         Catch ex As Exception
             Return 0
@@ -63,11 +64,12 @@ Module log
         Try
             Dim aux As String = path
 
-            Dim registro As StreamWriter = File.AppendText(aux)
-            registro.WriteLine()
-            registro.WriteLine(mensaje)
-            registro.Flush()
-            registro.Close()
+            Using registro As StreamWriter = File.AppendText(aux)
+                registro.WriteLine()
+                registro.WriteLine(mensaje)
+                registro.Flush()
+                registro.Close()
+            End Using
         Catch ex As Exception
 
         End Try
@@ -80,14 +82,15 @@ Module log
         'Cierra el fichero Log añadiendo la informacion del total de elementos cache'd
         Try
             Dim aux As String = path
-            Dim registro As StreamWriter = File.AppendText(aux)
-            registro.WriteLine()
-            registro.WriteLine("--------------------------------------------------------------------")
-            registro.WriteLine("TOTAL:     " & total.ToString)
-            registro.WriteLine("Copied:    " & copiados.ToString)
-            registro.WriteLine("Errors:    " & errores.ToString)
-            registro.Flush()
-            registro.Close()
+            Using registro As StreamWriter = File.AppendText(aux)
+                registro.WriteLine()
+                registro.WriteLine("--------------------------------------------------------------------")
+                registro.WriteLine("TOTAL:     " & total.ToString)
+                registro.WriteLine("Copied:    " & copiados.ToString)
+                registro.WriteLine("Errors:    " & errores.ToString)
+                registro.Flush()
+                registro.Close()
+            End Using
         Catch ex As Exception
 
         End Try

@@ -40,6 +40,8 @@ Public Class CopyTests
     Public Sub StartCopiesEachTickedFileUnderItsRealNameAndLogsTheTotals()
         Using frm As frmPrincipal = Preparar()
             Assert.Empty(Empezar(frm, Sub(d) d.btnAceptar.PerformClick()))
+            ' Both readers of cache.ini are closed, so it can be written again.
+            File.AppendAllText(Path.Combine(cache, "cache.ini"), "")
         End Using
         For i As Integer = 0 To Esperados.GetLength(0) - 1
             Assert.Equal("stand-in content of " & Esperados(i, 1),
