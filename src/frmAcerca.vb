@@ -26,8 +26,6 @@ Public Class frmAcerca
 
     Private Sub lnkWeb_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkWeb.LinkClicked
 
-        Dim pClankck As New Process
-
         ' Starting a URL opens it in the default browser. Marking the link visited changes its
         ' colour.
         Process.Start("http://clan.example/")
@@ -37,16 +35,12 @@ Public Class frmAcerca
 
     Private Sub lnkMadWeb_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkMadWeb.LinkClicked
 
-        Dim pMad As New Process
-
         Process.Start("http://friends.example/")
         Me.lnkMadWeb.LinkVisited = True
 
     End Sub
 
     Private Sub lnkCorreo_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkCorreo.LinkClicked
-
-        Dim pMail As New Process
 
         ' A mailto address opens the default mail client. This link is not marked visited.
         Process.Start("mailto:author@mail.example")
