@@ -21,7 +21,7 @@ Module confi
         Dim clave, path As String
         Dim fs As FileStream
 
-        path = Directory.GetCurrentDirectory.ToString + "\UTCacher.ini"
+        path = Directory.GetCurrentDirectory + "\UTCacher.ini"
 
         Try
             Dim r As RegistryKey = Registry.LocalMachine.OpenSubKey _
@@ -77,7 +77,7 @@ Module confi
         Dim parse() As String
         Dim path As String
 
-        path = Directory.GetCurrentDirectory.ToString + "\UTCacher.ini"
+        path = Directory.GetCurrentDirectory + "\UTCacher.ini"
 
         Dim fileIn As StreamReader = New StreamReader(path)
 
@@ -124,13 +124,13 @@ Module confi
                         End If
 
                     Case "LANG"
-                        pIdioma = CStr(parse(1))
+                        pIdioma = parse(1)
 
                     Case "CACHE"
-                        pCache = CStr(parse(1))
+                        pCache = parse(1)
 
                     Case "DESTINATION"
-                        pDestino = CStr(parse(1))
+                        pDestino = parse(1)
 
                     ' The section header and blank lines end up here and are ignored.
                     Case Else
@@ -163,7 +163,7 @@ Module confi
         Try
 
 
-            path = Directory.GetCurrentDirectory.ToString + "\UTCacher.ini"
+            path = Directory.GetCurrentDirectory + "\UTCacher.ini"
 
             If File.Exists(path) Then
                 File.Delete(path)

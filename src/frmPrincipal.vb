@@ -155,10 +155,10 @@ Partial Friend Class frmPrincipal
                         NombreLog = log.SacarNombre()
                         ' The Logs folder is placed under the current directory, not the
                         ' executable's folder.
-                        If Not System.IO.Directory.Exists(System.IO.Directory.GetCurrentDirectory.ToString + "\Logs") Then
-                            MkDir(System.IO.Directory.GetCurrentDirectory.ToString + "\Logs")
+                        If Not System.IO.Directory.Exists(System.IO.Directory.GetCurrentDirectory + "\Logs") Then
+                            MkDir(System.IO.Directory.GetCurrentDirectory + "\Logs")
                         End If
-                        NombreLog = System.IO.Directory.GetCurrentDirectory.ToString + "\Logs\" + NombreLog
+                        NombreLog = System.IO.Directory.GetCurrentDirectory + "\Logs\" + NombreLog
                         log.CrearLog(NombreLog)
                     End If
 
@@ -372,7 +372,7 @@ Partial Friend Class frmPrincipal
 
     Private Sub frmPrincipal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Comprobamos si existe el fichero de Configuración, si no existe lo creamos
-        If IO.File.Exists(System.IO.Directory.GetCurrentDirectory.ToString + "\UTCacher.ini") = False Then
+        If IO.File.Exists(System.IO.Directory.GetCurrentDirectory + "\UTCacher.ini") = False Then
             confi.CreaFicheroConf()
         End If
         'Cargamos la configuración del fichero de Configuración
