@@ -11,7 +11,7 @@ Module log
         'estableciendo los caracteres no permitidos como los dos puntos y ...
         Try
             Dim aux As String
-            aux = aux + DateTime.Now.ToString + ".log"
+            aux = DateTime.Now.ToString + ".log"
             ' Slashes and colons are not allowed in file names.
             aux = aux.Replace("/", "-")
             aux = aux.Replace(":", ".")
@@ -27,20 +27,17 @@ Module log
         'Crea el log en la ruta especificada
         'Codigos Error: 0-> error, 1-> log creado, 2-> ya existe un log con el mismo nombre
         Try
-            Dim aux As String = path
-
-
             ' An existing log is left untouched and 2 is returned.
-            If File.Exists(aux) Then
+            If File.Exists(path) Then
                 Return 2
             End If
 
-            Dim log As FileStream = File.Create(aux)
+            Dim log As FileStream = File.Create(path)
             ' The stream from Create must be closed first, or AppendText cannot open the file and
             ' 0 is returned.
             log.Close()
 
-            Using registro As StreamWriter = File.AppendText(aux)
+            Using registro As StreamWriter = File.AppendText(path)
                 registro.WriteLine("FICHERO REGISTRO DE UT CACHER")
                 registro.WriteLine("Fecha: " & DateTime.Now.ToString)
                 registro.WriteLine()
@@ -62,9 +59,7 @@ Module log
 
         'Añade una linea de texto al site de los cache'd
         Try
-            Dim aux As String = path
-
-            Using registro As StreamWriter = File.AppendText(aux)
+            Using registro As StreamWriter = File.AppendText(path)
                 registro.WriteLine()
                 registro.WriteLine(mensaje)
                 registro.Flush()
@@ -81,8 +76,7 @@ Module log
     Public Sub CerrarLog(ByVal path As String, ByVal total As Integer, ByVal copiados As Integer, ByVal errores As Integer)
         'Cierra el fichero Log añadiendo la informacion del total de elementos cache'd
         Try
-            Dim aux As String = path
-            Using registro As StreamWriter = File.AppendText(aux)
+            Using registro As StreamWriter = File.AppendText(path)
                 registro.WriteLine()
                 registro.WriteLine("--------------------------------------------------------------------")
                 registro.WriteLine("TOTAL:     " & total.ToString)
