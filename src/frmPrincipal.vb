@@ -110,7 +110,7 @@ Partial Friend Class frmPrincipal
 
         Dim NombreLog As String
         Dim archivo As String
-        Dim Cont2 As Integer
+        Dim ContSeleccionados As Integer
         Dim cont As Integer
         Dim err As Integer
         Dim Total As Integer
@@ -131,7 +131,7 @@ Partial Friend Class frmPrincipal
             If Not ComprobarDirectorios() Then
                 MessageBox.Show("Some directory is not valid.")
             Else
-                Cont2 = 0 ' Contador de ficheros coincidentes con la tabla
+                ContSeleccionados = 0 ' Contador de ficheros coincidentes con la tabla
                 cont = 0 ' Contador de archivos que se han podido copiar satisfactoriamente
                 err = 0 ' Contador de errores en la copia
                 ' The paths in the boxes are used, whether typed or found with Search.
@@ -143,7 +143,7 @@ Partial Friend Class frmPrincipal
 
                 ' Counts the same confi.tabla that Seleccionar returns, so Total equals the number
                 ' of rows the loop copies and fits the bar's Maximum.
-                If Not TablaFicheros Is Nothing Then Total = NumeroLineasFichero() 'Averiguamos el numero de lineas seleccionadas en el DataSet TablaFicheros que tiene el valor VERDADERO
+                If Not TablaFicheros Is Nothing Then Total = NumeroFilasSeleccionadas() 'Averiguamos el numero de lineas seleccionadas en el DataSet TablaFicheros que tiene el valor VERDADERO
                 pbrBarraProgreso.Maximum = Total
 
                 ' A Nothing table (the selection was cancelled) is not counted and leaves Total at
@@ -172,22 +172,22 @@ Partial Friend Class frmPrincipal
                             ' Column 0 holds the selection flag. Unselected rows do not advance
                             ' the bar, which keeps it in step with Total.
                             If fila(0) = True Then ' Si el fichero esta seleccionado
-                                Cont2 += 1
+                                ContSeleccionados += 1
 
                                 ' Creamos el path completo el origen y destino
                                 ' La ruta del origen
                                 archivo = confi.pCache + "\" & fila(3)
 
                                 ' y la ruta del destino
-                                Dim carpeta As String = confi.pDestino + "\" & fila(1)
+                                Dim destino As String = confi.pDestino + "\" & fila(1)
 
                                 ' Copiamos el archivo, siempre que ambas rutas queden dentro de sus directorios base
                                 Dim copiado As Integer
                                 ' Both the destination and the source must resolve inside their
                                 ' base folders; otherwise -1 is used, which falls into Case Else
                                 ' and is counted as an error.
-                                If DentroDeDirectorio(carpeta, confi.pDestino) AndAlso DentroDeDirectorio(archivo, confi.pCache) Then
-                                    copiado = Varios.CopiarFichero(archivo, carpeta)
+                                If DentroDeDirectorio(destino, confi.pDestino) AndAlso DentroDeDirectorio(archivo, confi.pCache) Then
+                                    copiado = Varios.CopiarFichero(archivo, destino)
                                 Else
                                     copiado = -1
                                 End If
@@ -197,32 +197,32 @@ Partial Friend Class frmPrincipal
                                     Case 0
                                         If confi.pLog = True Then
                                             err += 1
-                                            log.AñadirLinea("ERROR! Exception trying copy file " + archivo + " to " + carpeta + ".", NombreLog)
+                                            log.AñadirLinea("ERROR! Exception trying copy file " + archivo + " to " + destino + ".", NombreLog)
                                         End If
                                     Case 1
                                         If confi.pLog = True Then
                                             cont += 1
-                                            log.AñadirLinea("Original file " + archivo + " cannot be passed to " + carpeta + ".", NombreLog)
+                                            log.AñadirLinea("Original file " + archivo + " cannot be passed to " + destino + ".", NombreLog)
                                         End If
                                     Case 2
                                         If confi.pLog = True Then
                                             err += 1
-                                            log.AñadirLinea("Original file not exist: " + archivo + " and cannot create destiny file: " + carpeta + ".", NombreLog)
+                                            log.AñadirLinea("Original file not exist: " + archivo + " and cannot create destiny file: " + destino + ".", NombreLog)
                                         End If
                                     Case 3
                                         If confi.pLog = True Then
                                             cont += 1
-                                            log.AñadirLinea("Original file " + carpeta + "EXIST--> OVERWRITED", NombreLog)
+                                            log.AñadirLinea("Original file " + destino + "EXIST--> OVERWRITED", NombreLog)
                                         End If
                                     Case 4
                                         If confi.pLog = True Then
                                             cont += 1
-                                            log.AñadirLinea("Destiny file " + carpeta + "EXIST--> NOT OVERWRITED", NombreLog)
+                                            log.AñadirLinea("Destiny file " + destino + "EXIST--> NOT OVERWRITED", NombreLog)
                                         End If
                                     Case Else
                                         If confi.pLog = True Then
                                             err += 1
-                                            log.AñadirLinea("Indefined ERROR in create file: " + carpeta + " from original file: " + archivo, NombreLog)
+                                            log.AñadirLinea("Indefined ERROR in create file: " + destino + " from original file: " + archivo, NombreLog)
                                         End If
                                 End Select
                                 pbrBarraProgreso.Increment(1)
@@ -235,7 +235,7 @@ Partial Friend Class frmPrincipal
                         End Try
                     Next
                     ' fin del for each fila
-                    log.CerrarLog(NombreLog, Cont2, cont, err)
+                    log.CerrarLog(NombreLog, ContSeleccionados, cont, err)
                 End If
             End If
             archivocache.Close()
@@ -324,7 +324,7 @@ Partial Friend Class frmPrincipal
     ''' <summary>
     ''' On an exception, returns the count reached so far.
     ''' </summary>
-    Private Function NumeroLineasFichero() As Integer
+    Private Function NumeroFilasSeleccionadas() As Integer
         Dim fila As DataRow
         Dim numFilas As Integer
 

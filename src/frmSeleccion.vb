@@ -142,16 +142,16 @@ Partial Public Class frmSeleccion
     End Sub
 
     Private Sub CargaDatosCache()
-        Dim swCache As System.IO.StreamReader = Nothing
+        Dim srCache As System.IO.StreamReader = Nothing
         Try
             Dim strCad As String
             Dim reg As DataRow
 
             ' leemos el cache y copiamos en el la relac 
-            swCache = New IO.StreamReader(confi.pCache & "\cache.ini")
+            srCache = New IO.StreamReader(confi.pCache & "\cache.ini")
             ' ReadLine gives Nothing at end of file; an empty file leaves an empty grid.
             Do
-                strCad = swCache.ReadLine
+                strCad = srCache.ReadLine
 
                 If Not strCad Is Nothing Then
                     '   Separamos el archivo y extensión 
@@ -175,7 +175,7 @@ Partial Public Class frmSeleccion
             ' On a read error the rows added so far stay and the dialog still opens.
             MessageBox.Show(excepcion.Message)
         Finally
-            If Not swCache Is Nothing Then swCache.Close()
+            If Not srCache Is Nothing Then srCache.Close()
         End Try
     End Sub
 
